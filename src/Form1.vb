@@ -15,12 +15,9 @@ Public Class Form1
         Mydata(5) = 1
         Mydata(6) = 2
         Mydata(7) = 2
-        ip(0) = 192
-        ip(1) = 168
-        ip(2) = 10
-        ip(3) = 200
-        ' Port 20000 and the device address are repeated in all three handlers, so keep them in
-        ' step.
+        System.Net.IPAddress.Parse(My.Settings.TowerAddress).GetAddressBytes().CopyTo(ip, 0)
+        ' Port 20000 is repeated in all three handlers, so keep it in step; the device address
+        ' comes from My.Settings.TowerAddress.
         iRet = Tcp_Qu_RW(20000, ip(0), Mydata(0))
         ' Negating True gives 1 and False gives 0, so iBool simply equals iRet.
         iBool = If(-iRet = 0, False, True)
@@ -45,10 +42,7 @@ Public Class Form1
         Mydata(5) = 0
         Mydata(6) = 0
         Mydata(7) = 0
-        ip(0) = 192
-        ip(1) = 168
-        ip(2) = 10
-        ip(3) = 200
+        System.Net.IPAddress.Parse(My.Settings.TowerAddress).GetAddressBytes().CopyTo(ip, 0)
         iRet = Tcp_Qu_RW(20000, ip(0), Mydata(0))
         iBool = If(-iRet = 0, False, True)
         If iBool = True Then
@@ -66,10 +60,7 @@ Public Class Form1
         Dim st As String
         data(0) = &H0
         data(1) = &H0
-        ipdata(0) = 192
-        ipdata(1) = 168
-        ipdata(2) = 10
-        ipdata(3) = 200
+        System.Net.IPAddress.Parse(My.Settings.TowerAddress).GetAddressBytes().CopyTo(ipdata, 0)
         ' The call fills this buffer, and bytes 2, 3 and 7 are read back after it returns.
         iRet = Tcp_Qu_RW(20000, ipdata(0), data(0))
         iBool = If(-iRet = 0, False, True)
