@@ -4,7 +4,6 @@ Public Class Form1
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim iRet As Boolean
-        Dim iBool As Boolean
         Dim Mydata(15) As Byte
         Dim ip(4) As Byte
         Mydata(0) = 1
@@ -19,9 +18,7 @@ Public Class Form1
         ' Port 20000 is repeated in all three handlers, so keep it in step; the device address
         ' comes from My.Settings.TowerAddress.
         iRet = Tcp_Qu_RW(20000, ip(0), Mydata(0))
-        ' Negating True gives 1 and False gives 0, so iBool simply equals iRet.
-        iBool = If(-iRet = 0, False, True)
-        If iBool = True Then
+        If iRet Then
             Text1.Text = " Send Success"
         Else
             Text1.Text = " Send Error"
@@ -30,7 +27,6 @@ Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim iRet As Boolean
-        Dim iBool As Boolean
         Dim Mydata(15) As Byte
         Dim ip(4) As Byte
         ' Same eight-byte layout as Lamp_write, with every field zero.
@@ -44,8 +40,7 @@ Public Class Form1
         Mydata(7) = 0
         System.Net.IPAddress.Parse(My.Settings.TowerAddress).GetAddressBytes().CopyTo(ip, 0)
         iRet = Tcp_Qu_RW(20000, ip(0), Mydata(0))
-        iBool = If(-iRet = 0, False, True)
-        If iBool = True Then
+        If iRet Then
             Text1.Text = " All_off"
         Else
             Text1.Text = " Send Error"
@@ -54,7 +49,6 @@ Public Class Form1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim iRet As Boolean
-        Dim iBool As Boolean
         Dim data(15) As Byte
         Dim ipdata(4) As Byte
         Dim st As String
@@ -63,9 +57,8 @@ Public Class Form1
         System.Net.IPAddress.Parse(My.Settings.TowerAddress).GetAddressBytes().CopyTo(ipdata, 0)
         ' The call fills this buffer, and bytes 2, 3 and 7 are read back after it returns.
         iRet = Tcp_Qu_RW(20000, ipdata(0), data(0))
-        iBool = If(-iRet = 0, False, True)
         st = " "
-        If iBool = True Then
+        If iRet Then
             ' Any value other than 0 or 1 is shown as blinking, and for sound any nonzero value
             ' means on.
             If (data(2) = 0) Then
